@@ -321,7 +321,12 @@ Public Class Uctl_compare
 
             '--- Werte holen
             sDateiName = Convert.ToString(DGView.Rows(DGView.CurrentRow.Index).Cells("DateiName").Value)
-            sDateiPfad = Convert.ToString(DGView.Rows(DGView.CurrentRow.Index).Cells("DateiPfad").Value)
+            ' As in BtnCompare_Click: the cell holds the folder (auto search) or the file (added
+            ' manually); both give the file's full path.
+            sDateiPfad = System.IO.Path.GetDirectoryName(Convert.ToString(DGView.Rows(DGView.CurrentRow.Index).Cells("DateiPfad").Value))
+            If sDateiPfad = "" Then sDateiPfad = Convert.ToString(DGView.Rows(DGView.CurrentRow.Index).Cells("DateiPfad").Value)
+            If Microsoft.VisualBasic.Right(sDateiPfad, 1) <> "\" Then sDateiPfad += "\"
+            sDateiPfad += sDateiName
 
             If Microsoft.VisualBasic.Right(sDateiName, 4) <> ".mdb" Then
                 MessageBox.Show("Die manuelle Reparatur kann ausschließlich MDB-Datenbanken reparieren!", "Reparatur-Funktion", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -339,7 +344,7 @@ Public Class Uctl_compare
             ' Quotes are stripped so the path cannot break out of its quoted argument. Shell
             ' starts Access without waiting, so the next message reports the launch, not the end
             ' of compaction.
-            Shell("""" & sPath & "MSAccess.exe" & """ """ & sDateiPfad.Replace("""", "") & """ /compact", AppWinStyle.MinimizedFocus)
+            Shell("""" & sPath & "msaccess.exe" & """ """ & sDateiPfad.Replace("""", "") & """ /compact", AppWinStyle.MinimizedFocus)
 
             txtMessage.Text += "Datenbankreparatur für die DB: " & sDateiName & " erfolgreich ausgeführt!" & vbNewLine
             txtMessage.Refresh()

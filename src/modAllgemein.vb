@@ -37,6 +37,21 @@ Module modAllgemein
 
 #End Region
 
+#Region "Fehler"
+
+    ''' <summary>
+    ''' Public Sub Fehlerbehandlung(sZeit As String, sFehler As String)
+    ''' </summary>
+    ''' <param name="sZeit">Zeitpunkt des Fehlers</param>
+    ''' <param name="sFehler">Fehlermeldung mit StackTrace</param>
+    Public Sub Fehlerbehandlung(sZeit As String, sFehler As String)
+        ' The error is logged, not shown: time and text are appended to the error log in the
+        ' program folder.
+        IO.File.AppendAllText(GetPath() & "Fehlerprotokoll.log", sZeit & vbNewLine & sFehler & vbNewLine & vbNewLine)
+    End Sub
+
+#End Region
+
 #End Region
 
 End Module
