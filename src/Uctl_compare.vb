@@ -317,6 +317,8 @@ Public Class Uctl_compare
                     MessageBox.Show("CashPro konnte keine Microsoft Runtime auf dem Rechner zuordnen. Bitte installieren Sie die Microsoft Runtime manuell direkt von unserer Homepage", "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                     Exit Sub
                 End If
+            Else
+                sPath = ""
             End If
 
             '--- Werte holen

@@ -10,9 +10,10 @@ Public Class frmKomp
               pMaster.ClientRectangle.Width,
               pMaster.ClientRectangle.Height)
 
-        Dim brush As New Drawing2D.LinearGradientBrush(rect, Color.White, Color.LightGray, Drawing2D.LinearGradientMode.Vertical)
+        Using brush As New Drawing2D.LinearGradientBrush(rect, Color.White, Color.LightGray, Drawing2D.LinearGradientMode.Vertical)
 
-        e.Graphics.FillRectangle(brush, rect)
+            e.Graphics.FillRectangle(brush, rect)
+        End Using
     End Sub
 
 
@@ -23,6 +24,9 @@ Public Class frmKomp
         Try
             ' Clearing first keeps exactly one panel in pMaster; each button swaps in a new
             ' instance.
+            For Each ctlAlt As Control In pMaster.Controls.Cast(Of Control).ToList()
+                ctlAlt.Dispose()
+            Next
             pMaster.Controls.Clear()
             Dim UserControl As Uctl_compare = New Uctl_compare
             pMaster.Controls.Add(UserControl)
@@ -35,6 +39,9 @@ Public Class frmKomp
 
     Private Sub BtnWartung_Click(sender As Object, e As EventArgs) Handles btnWartung.Click
         Try
+            For Each ctlAlt As Control In pMaster.Controls.Cast(Of Control).ToList()
+                ctlAlt.Dispose()
+            Next
             pMaster.Controls.Clear()
             Dim UserControl As Uctl_compare = New Uctl_compare
             pMaster.Controls.Add(UserControl)
@@ -46,6 +53,9 @@ Public Class frmKomp
 
     Private Sub BtnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         Try
+            For Each ctlAlt As Control In pMaster.Controls.Cast(Of Control).ToList()
+                ctlAlt.Dispose()
+            Next
             pMaster.Controls.Clear()
             Dim UserControl As uctl_tableexport = New uctl_tableexport
             pMaster.Controls.Add(UserControl)
@@ -57,6 +67,9 @@ Public Class frmKomp
 
     Private Sub BtnExportPruef_Click(sender As Object, e As EventArgs) Handles btnExportPruef.Click
         Try
+            For Each ctlAlt As Control In pMaster.Controls.Cast(Of Control).ToList()
+                ctlAlt.Dispose()
+            Next
             pMaster.Controls.Clear()
             Dim UserControl As Uctl_exportpruef = New Uctl_exportpruef
             pMaster.Controls.Add(UserControl)

@@ -31,10 +31,12 @@ Public Class StartTests
     Sub DBWartung_ZeigtEinNeuesWartungspanel()
         Dim frm As frmKomp = Hauptfenster()
         Klicken(frm, "btnExport")
+        Dim ucAlt As Control = Suchen(Of Panel)(frm, "pMaster").Controls(0)
 
         Klicken(frm, "btnWartung")
 
         Assert.IsType(Of Uctl_compare)(Suchen(Of Panel)(frm, "pMaster").Controls.Cast(Of Control).Single())
+        Assert.True(ucAlt.IsDisposed)
     End Sub
 
     <Fact>
