@@ -377,7 +377,7 @@ Public Class Uctl_compare
     ''' Checks and unpacks a password-protected ZIP backup into a chosen folder, overwriting
     ''' existing files there.
     ''' </summary>
-    Private Sub BtnDBNew_Click(sender As Object, e As EventArgs) Handles btnUnzip.Click
+    Private Sub BtnUnzip_Click(sender As Object, e As EventArgs) Handles btnUnzip.Click
         '--- Datenbanken entpacken und die aktuellen Überschreiben
         Dim strQuelle As String = Nothing
         Dim strZielverzeichnis As String = Nothing
