@@ -20,7 +20,7 @@ Public Class frmKomp
     ''' <summary>
     ''' Also runs on Load, so the maintenance panel is shown at startup without a click.
     ''' </summary>
-    Private Sub FrmForm1(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmKomp_WartungAnzeigen(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Clearing first keeps exactly one panel in pMaster; each button swaps in a new
             ' instance.
