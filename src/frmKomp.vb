@@ -102,7 +102,7 @@ Public Class frmKomp
 
     Private Function FDBEngine120Install_Check() As Boolean
 
-        Dim blnTrue As Boolean = False
+        Dim blnVorhanden As Boolean = False
         Dim sVal As String = Nothing
 
         Try
@@ -113,7 +113,7 @@ Public Class frmKomp
 
             If Not (sVal = "Nothing" Or Len(sVal) = 0) Then
                 'Ist vorhanden
-                blnTrue = True
+                blnVorhanden = True
             End If
 
         Catch ex As Exception
@@ -121,7 +121,7 @@ Public Class frmKomp
             ' installed.
             Fehlerbehandlung(Now(), ex.Message & vbNewLine & ex.StackTrace)
         End Try
-        Return blnTrue
+        Return blnVorhanden
     End Function
 #End Region
 
