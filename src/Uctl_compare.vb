@@ -270,7 +270,7 @@ Public Class Uctl_compare
     ''' </summary>
     Private Function Dateigroeße(sDatei As String) As String
         ' If FileInfo fails, the error is logged and "0" is returned instead of a size.
-        Dim sDateigröße As String = 0
+        Dim sDateigröße As String = "0"
         Try
             Dim fInfo As New System.IO.FileInfo(sDatei)
             Dim iFileSize As Long = fInfo.Length
